@@ -598,7 +598,8 @@ Partial Class EBTMessageLogViewer
         'bsEBTMsgLog
         '
         Me.bsEBTMsgLog.DataMember = "cEBTMessageLogList"
-        Me.bsEBTMsgLog.DataSource = GetType(TALMEBEX.SystemWide.EBTMessageLogViewer.Interface.BusinessEntities.cEBTMessageLogDatasetEntity)
+        ' An empty entity rather than its type: Mono drops the DataMember of a type source.
+        Me.bsEBTMsgLog.DataSource = New TALMEBEX.SystemWide.EBTMessageLogViewer.Interface.BusinessEntities.cEBTMessageLogDatasetEntity
         '
         'hpHelp
         '
