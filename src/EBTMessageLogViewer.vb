@@ -34,7 +34,9 @@ Public Class EBTMessageLogViewer
     Public Sub BindData() Implements IEBTMessageLogViewer.BindData
 
         ' The whole list is replaced on each call. The binding source reads the
-        ' cEBTMessageLogList member of this entity.
+        ' cEBTMessageLogList member of this entity. The current row goes back to the first one
+        ' beforehand, since Mono's grid fails when the new list is shorter than the current row.
+        bsEBTMsgLog.Position = 0
         bsEBTMsgLog.DataSource = _presenter.EBTMessageEntity
 
     End Sub

@@ -130,7 +130,8 @@ Public Class ModalWorkspace : Implements IWorkspace
                                        .FormBorderStyle = FormBorderStyle.FixedDialog, .ShowInTaskbar = False, .StartPosition = FormStartPosition.CenterParent}
             _smartParts.Add(view)
             dialog.Controls.Add(view)
-            view.Show()
+            ' Shown only once the dialog loads, so that Mono's modal loop does not disable the view.
+            AddHandler dialog.Load, Sub() view.Show()
             dialog.ShowDialog(_owner)
         End Using
     End Sub
