@@ -11,7 +11,6 @@ Namespace TALMEBEX.Services.SystemAdministration.BusinessObjects
 
     Public Class EBTMessageLogReadOnly
         Public Property EconomicUnitNr As Long
-        Public Property EBTMessageTypeCd As String
         Public Property EBTMessageTypeDc As String
         Public Property EBTMessageDt As DateTimeOffset
         Public Property LatestDisposition As String
@@ -58,7 +57,7 @@ Namespace TALMEBEX.SystemAdminProxyService
                                messageTypes.Contains(message.@Type) AndAlso outcomeCodes.Contains(message.@Outcome)
                          Order By sent Descending
                          Select New EBTMessageLogReadOnly With {
-                             .EconomicUnitNr = CLng(message.@EconomicUnitNr), .EBTMessageTypeCd = message.@Type, .EBTMessageTypeDc = typeNames(message.@Type),
+                             .EconomicUnitNr = CLng(message.@EconomicUnitNr), .EBTMessageTypeDc = typeNames(message.@Type),
                              .EBTMessageDt = sent, .LatestDisposition = message.@LatestDisposition, .EBTMessageContentsXML = message.<Contents>.Value,
                              .EBTMessageLogResponseList = (From response In message.<Response>
                                                            Select New EBTMessageLogResponse With {
