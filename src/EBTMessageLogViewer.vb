@@ -148,11 +148,13 @@ Public Class EBTMessageLogViewer
 
             End If
 
-            ' -1 is passed when the Economic Unit box is blank.
-            Dim intEU As Long = -1
+            ' -1 is passed when the Economic Unit box is blank. Text that is not a whole number in
+            ' Integer range, as the server takes it, is reported and no search runs.
+            Dim intEU As Integer = -1
 
-            If Not String.IsNullOrWhiteSpace(txtEconomicUnit.Text) Then
-                intEU = Long.Parse(txtEconomicUnit.Text.Trim)
+            If Not String.IsNullOrWhiteSpace(txtEconomicUnit.Text) AndAlso Not Integer.TryParse(txtEconomicUnit.Text.Trim, intEU) Then
+                MessageBox.Show("Economic Unit Number must be a whole number.")
+                Exit Sub
             End If
 
             _presenter.GetEBTMessages(dtmStartDate.Value, dtmStartTime.Value, dtmEndDate.Value, dtmEndTime.Value, lstStrMsgType, chkAbnormal.Checked, chkTimeout.Checked, chkSuccess.Checked, chkIncludeQueryMessageTypes.Checked, intEU)

@@ -306,8 +306,13 @@ Public Class EBTMessageLogViewerPresenter
             ' With no resolver, external DTDs and entities referenced by the logged XML are not
             ' fetched while loading.
             xmlDoc.XmlResolver = Nothing
-            ' Malformed XML throws XmlException here, and no popup is raised.
-            xmlDoc.LoadXml(xmlString)
+            ' Malformed XML is reported, as the response popup does, and no popup is raised.
+            Try
+                xmlDoc.LoadXml(xmlString)
+            Catch ex As XmlException
+                MessageBox.Show("Malformed Xml")
+                Return
+            End Try
 
             ' Every element named exactly Password, at any depth, has its whole text replaced by a
             ' fixed mask. The popup therefore shows neither the value nor its length.
@@ -393,21 +398,24 @@ Public Class EBTMessageLogViewerPresenter
             dtPicMessage.Add(endDateNp)
         End If
 
-        ' Built even when a date was missing, so the comparison below also runs in that case.
-        startDateTime = New DateTimeOffset(startDt.Year, startDt.Month, startDt.Day, startTm.Hour, startTm.Minute, startTm.Second,
-                                            startTimeZone.GetUtcOffset(New Date(startDt.Year, startDt.Month, startDt.Day)))
-        endDateTime = New DateTimeOffset(EndDt.Year, EndDt.Month, EndDt.Day, EndTm.Hour, EndTm.Minute, EndTm.Second, _
-                                         startTimeZone.GetUtcOffset(New Date(EndDt.Year, EndDt.Month, EndDt.Day)))
+        ' Built and compared only when both dates were entered: the first day at a time before
+        ' the zone's offset has no UTC instant.
+        If dtPicMessage.Count = 0 Then
+            startDateTime = New DateTimeOffset(startDt.Year, startDt.Month, startDt.Day, startTm.Hour, startTm.Minute, startTm.Second,
+                                                startTimeZone.GetUtcOffset(New Date(startDt.Year, startDt.Month, startDt.Day, startTm.Hour, startTm.Minute, startTm.Second)))
+            endDateTime = New DateTimeOffset(EndDt.Year, EndDt.Month, EndDt.Day, EndTm.Hour, EndTm.Minute, EndTm.Second, _
+                                             startTimeZone.GetUtcOffset(New Date(EndDt.Year, EndDt.Month, EndDt.Day, EndTm.Hour, EndTm.Minute, EndTm.Second)))
 
 
-        ' DateTimeOffset compares instants, not wall-clock values. Each offset is the local zone's
-        ' offset at midnight of that day, so start and end dates on either side of a
-        ' daylight-saving change still compare correctly.
-        If startDateTime > endDateTime Then
-            ''First date is greater than the second date
-            Dim dateCmpMessage As cErrorMessage
-            dateCmpMessage = _errorService.GetErrorMessage(9035)
-            dtPicMessage.Add(dateCmpMessage)
+            ' DateTimeOffset compares instants, not wall-clock values. Each offset is the local zone's
+            ' offset at that date and time, so start and end times on either side of a
+            ' daylight-saving change still compare correctly.
+            If startDateTime > endDateTime Then
+                ''First date is greater than the second date
+                Dim dateCmpMessage As cErrorMessage
+                dateCmpMessage = _errorService.GetErrorMessage(9035)
+                dtPicMessage.Add(dateCmpMessage)
+            End If
         End If
 
         RaiseEvent SendMessages(Me, New EventArgs(Of ClientList(Of cErrorMessage))(dtPicMessage))

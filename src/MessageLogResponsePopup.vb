@@ -199,11 +199,10 @@ Partial Public Class MessageLogResponsePopup : Inherits BaseClass_Simple_Popup
                 Dim cellDisplayRectangle As Rectangle = Me.DataGridView1.GetColumnDisplayRectangle(e.ColumnIndex, False)
                 Dim rowDisplayRectangle As Rectangle = Me.DataGridView1.GetRowDisplayRectangle(e.RowIndex, False)
 
-                ' X starts one cell width left of the column, and the Show call adds that width
-                ' back. Y is the bottom of the cell, counted from row 0. For a column at 400 with
-                ' width 125, row 2 with height 22, and the grid at (13,117), the tip shows at
-                ' (413,183).
-                Dim toolTipArea As New Rectangle(cellDisplayRectangle.X - currentCell.Size.Width, (e.RowIndex) * currentCell.Size.Height, currentCell.Size.Width, currentCell.Size.Height)
+                ' X and Y start one cell width and height before the cell as displayed, below the
+                ' header and after scrolling, and the Show call adds them back, so the tip shows
+                ' at the cell's top left corner.
+                Dim toolTipArea As New Rectangle(cellDisplayRectangle.X - currentCell.Size.Width, rowDisplayRectangle.Y - currentCell.Size.Height, currentCell.Size.Width, currentCell.Size.Height)
 
                 ' Show the ToolTip on the position of Above line.X=Cell.Top Right border,Y=Cell.Top border,2000 ms.
                 Me.ToolTip1.Show(description1, Me, Me.DataGridView1.Location.X + toolTipArea.X + toolTipArea.Size.Width, Me.DataGridView1.Location.Y + toolTipArea.Y + toolTipArea.Size.Height, 2000)
@@ -221,14 +220,17 @@ Partial Public Class MessageLogResponsePopup : Inherits BaseClass_Simple_Popup
     Private _responsexml As String
 
     Private Sub bsResponse_CurrentChanged(sender As Object, e As EventArgs) Handles bsResponse.CurrentChanged
-        _responsexml = CurrentBoundResponse.EBTMessageResponseContentsXML
+        ' With no current item there is no response XML to show.
+        _responsexml = CurrentBoundResponse?.EBTMessageResponseContentsXML
 
         FormatXML()
     End Sub
 
     Private Sub FormatXML()
         Try
-            ' Empty or whitespace XML leaves the previous response text in the box unchanged.
+            ' The box is emptied first, so a response with empty or malformed XML never shows the
+            ' text of the row before it.
+            txtResponse.Text = String.Empty
             If _responsexml IsNot Nothing AndAlso Not String.IsNullOrWhiteSpace(_responsexml) Then
 
                 Dim stringWriter As New StringWriter()
@@ -243,8 +245,7 @@ Partial Public Class MessageLogResponsePopup : Inherits BaseClass_Simple_Popup
                 txtResponse.Text = stringWriter.ToString()
             End If
         Catch ex As XmlException
-            ' The previous text stays in the box. Every other exception is swallowed without any
-            ' message.
+            ' The box stays empty. Every other exception is swallowed without any message.
             MessageBox.Show("Malformed Xml")
         Catch ex As Exception
 

@@ -57,9 +57,9 @@ Public Class ModuleController : Inherits WorkItemController
 #End Region
 
     ''' <summary>
-    ''' Runs on a background thread, so the handler must not assume it is on the UI thread.
+    ''' Runs on the user interface thread, since it creates the view and shows it in a workspace.
     ''' </summary>
-    <EventSubscription("EBT Message Log Viewer", Thread:=ThreadOption.Background)> _
+    <EventSubscription("EBT Message Log Viewer", Thread:=ThreadOption.UserInterface)> _
     Public Sub OnLoadEBTMessageLogViewer(ByVal sender As Object, ByVal e As EventArgs)
 
         Dim oEBTMessageLogViewer As EBTMessageLogViewer
@@ -73,7 +73,7 @@ Public Class ModuleController : Inherits WorkItemController
     ''' <summary>
     ''' e.Data is the message contents, which the popup receives through WorkItem state.
     ''' </summary>
-    <EventSubscription("Message Log Viewer Popup", Thread:=ThreadOption.Background)> _
+    <EventSubscription("Message Log Viewer Popup", Thread:=ThreadOption.UserInterface)> _
     Public Sub OnLoadEBTMessageLogViewerPopup(ByVal sender As Object, ByVal e As EventArgs(Of String))
         Dim oEBTMessageLogViewerPopup As MessageLogPopup
         Dim oWindowSmartPartInfo As WindowSmartPartInfo
@@ -94,7 +94,7 @@ Public Class ModuleController : Inherits WorkItemController
     ''' The five event values are copied into named state entries in order, with the fifth, the
     ''' response list, stored under "Disposition".
     ''' </summary>
-    <EventSubscription("Response List PopUp", Thread:=ThreadOption.Background)> _
+    <EventSubscription("Response List PopUp", Thread:=ThreadOption.UserInterface)> _
     Public Sub OnLoadResponseListPopUp(ByVal sender As Object, ByVal e As EventArgs(Of Long, String, DateTimeOffset, String, ClientList(Of [Interface].BusinessEntities.cEBTMessageLogResponse)))
         Dim oMessageLogResponsePopup As MessageLogResponsePopup
         Dim oWindowSmartPartInfo As WindowSmartPartInfo

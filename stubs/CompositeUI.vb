@@ -216,7 +216,6 @@ Namespace Microsoft.Practices.CompositeUI.EventBroker
     End Enum
 
     Public Enum ThreadOption
-        Background
         UserInterface
     End Enum
 
@@ -237,7 +236,7 @@ Namespace Microsoft.Practices.CompositeUI.EventBroker
 
         Public ReadOnly Property Topic As String
 
-        ''' <summary>Every subscriber runs on the publishing thread, whatever it asks for here.</summary>
+        ''' <summary>Every subscriber runs on the publishing thread, the shell's user interface thread.</summary>
         Public Property Thread As ThreadOption
     End Class
 

@@ -41,6 +41,26 @@ Public Class ResponsePopupTests : Inherits ShellTest
     End Sub
 
     <Fact>
+    Public Sub AResponseWithoutXmlShowsNoXmlRatherThanTheRowBefore()
+        Dim viewer As EBTMessageLogViewer = OpenViewer()
+        Search(viewer, -2, -2)
+        Dim responses As New List(Of String)
+        OnNextDialog(Sub(dialog)
+                         Dim popup As MessageLogResponsePopup = DirectCast(dialog.Controls(0), MessageLogResponsePopup)
+                         popup.bsResponse.Position = 1
+                         responses.Add(popup.txtResponse.Text)
+                         popup.bsResponse.Position = 0
+                         responses.Add(popup.txtResponse.Text)
+                         popup.btnClose.PerformClick()
+                     End Sub)
+
+        ClickCell(viewer.grdEBTMessageLog, 6, 0)
+
+        Assert.Contains("<Reason>Host unavailable</Reason>", responses(0))
+        Assert.Equal("", responses(1))
+    End Sub
+
+    <Fact>
     Public Sub AMessageWithoutResponsesSaysSoAndOpensNoPopup()
         Dim viewer As EBTMessageLogViewer = OpenViewer()
         Search(viewer, -1, -1)

@@ -48,11 +48,48 @@ Public Class SearchTests : Inherits ShellTest
         Assert.False(presenter.Validate(Date.MinValue, noon, Date.MinValue, noon))
         Assert.Equal({"Start Date is required.", "End Date is required."}, ShellMessages())
 
+        ' Also in a zone ahead of UTC, where midnight of the first day lies before any UTC time.
+        Environment.SetEnvironmentVariable("TZ", "Asia/Tokyo")
+        ResetTimeZone()
+        Try
+            Assert.False(presenter.Validate(Date.MinValue, Date.Today, Date.Today, noon))
+            Assert.Equal({"Start Date is required."}, ShellMessages())
+        Finally
+            Environment.SetEnvironmentVariable("TZ", Nothing)
+            ResetTimeZone()
+        End Try
+
         Assert.False(presenter.Validate(Date.Today, noon, Date.Today, noon.AddMinutes(-1)))
         Assert.Equal({"The start date and time must not be later than the end date and time."}, ShellMessages())
 
         Assert.True(presenter.Validate(Date.Today, noon, Date.Today, noon))
         Assert.Empty(ShellMessages())
+    End Sub
+
+    ''' <summary>Makes TimeZone.CurrentTimeZone read the TZ variable again, which Mono otherwise keeps for a minute.</summary>
+    Private Shared Sub ResetTimeZone()
+        TimeZoneInfo.ClearCachedData()
+        GetType(TimeZone).GetMethod("ResetTimeZone", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, Nothing)
+    End Sub
+
+    <Fact>
+    Public Sub AnEconomicUnitThatIsNoIntegerIsReportedAndNoSearchRuns()
+        Dim server As New RecordingServer
+        shell.RootWorkItem.Services.Add(Of ISystemAdminProxyService)(server)
+        Dim viewer As EBTMessageLogViewer = OpenViewer()
+        Dim texts As New List(Of String)
+
+        For Each entered As String In {"10O234", "3000000000"}
+            viewer.txtEconomicUnit.Text = entered
+            OnNextDialog(Sub(dialog)
+                             texts.Add(MessageBoxText(dialog))
+                             dialog.Close()
+                         End Sub)
+            Search(viewer, -1, 0)
+        Next
+
+        Assert.Equal({"Economic Unit Number must be a whole number.", "Economic Unit Number must be a whole number."}, texts)
+        Assert.Null(server.MessageTypes)
     End Sub
 
     <Fact>
