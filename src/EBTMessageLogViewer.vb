@@ -166,15 +166,13 @@ Public Class EBTMessageLogViewer
 
     Private Sub grdEBTMessageLog_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdEBTMessageLog.CellClick
 
-        ' Column 0 is the Message link column, as placed by the column order set in
-        ' InitializeComponent; reordering the grid columns moves this index.
-        If e.ColumnIndex = 0 Then
+        ' The Message link column opens the message's XML.
+        If e.ColumnIndex = colMessageXML.Index Then
             _presenter.LoadXMLPopup(e.RowIndex)
         End If
 
-        ' Column 6 is the Disposition Details link column; the index must follow the column
-        ' order in InitializeComponent.
-        If e.ColumnIndex = 6 Then
+        ' The Disposition Details link column opens the message's responses.
+        If e.ColumnIndex = colDispositionLink.Index Then
             _presenter.LoadDetailsPopup(e.RowIndex)
         End If
 
