@@ -184,14 +184,14 @@ Public Class EBTMessageLogViewerPresenter
     ''' <summary>
     ''' Returns the EBT message log
     ''' </summary>
-    ''' <param name="messageType">list of message type codes</param>
+    ''' <param name="messageTypes">list of message type codes</param>
     Public Function GetEBTMessages(ByVal startdt As Date, ByVal starttm As Date, ByVal endDt As Date, ByVal endTm As Date,
-                                   ByVal messageType As List(Of String), ByVal abnormal As Boolean, ByVal timeout As Boolean,
+                                   ByVal messageTypes As List(Of String), ByVal abnormal As Boolean, ByVal timeout As Boolean,
                                    ByVal success As Boolean, ByVal includeQueryTypes As Boolean, ByVal economicUnitNr As Long) As cEBTMessageLogDatasetEntity
 
         Dim p_MsgStartdt As DateTimeOffset
         Dim p_MsgEndDt As DateTimeOffset
-        Dim EBTMessageTypeList As List(Of String) = New List(Of String)
+        Dim outcomeCodes As List(Of String) = New List(Of String)
         Dim messages As New ClientList(Of cErrorMessage) 'Creating an object for error/info messages
 
 
@@ -204,21 +204,21 @@ Public Class EBTMessageLogViewerPresenter
                                          TimeZone.CurrentTimeZone.GetUtcOffset(New Date(endDt.Year, endDt.Month, endDt.Day)))
 
 
-        'Message Types
-        EBTMessageTypeList.Add(String.Empty)
+        'Outcome codes
+        outcomeCodes.Add(String.Empty)
 
-        ' The type list always holds an empty-string entry first, so it is never empty even when
+        ' The outcome list always holds an empty-string entry first, so it is never empty even when
         ' no outcome box is checked. Each checked outcome adds its one-letter code after it.
         If abnormal Then
-            EBTMessageTypeList.Add("A")
+            outcomeCodes.Add("A")
         End If
 
         If timeout Then
-            EBTMessageTypeList.Add("T")
+            outcomeCodes.Add("T")
         End If
 
         If success Then
-            EBTMessageTypeList.Add("S")
+            outcomeCodes.Add("S")
         End If
 
         ''call service class and get list of records based on search criteria
@@ -236,7 +236,7 @@ Public Class EBTMessageLogViewerPresenter
         ' of 100, the service is asked for 101 rows. If 101 come back, only 100 are shown and
         ' message 9101 is raised. Economic unit numbers above Integer.MaxValue throw
         ' OverflowException in CInt.
-        ebtMessageLogsDomain = _systemAdminService.GetEBTMessageLogs(startdt, starttm, endDt, endTm, CInt(economicUnitNr), messageType, EBTMessageTypeList, thresholdValue + 1)
+        ebtMessageLogsDomain = _systemAdminService.GetEBTMessageLogs(startdt, starttm, endDt, endTm, CInt(economicUnitNr), messageTypes, outcomeCodes, thresholdValue + 1)
 
         'translate the ebtMessagesDb to presentation layer datasetEntity
         _EBTMessages = _translator.Translate(Of cEBTMessageLogDatasetEntity)(ebtMessageLogsDomain)
@@ -375,7 +375,7 @@ Public Class EBTMessageLogViewerPresenter
         Dim dtPicMessage As ClientList(Of cErrorMessage) = New ClientList(Of cErrorMessage)
 
         'Convert start and end time to UTC format
-        Dim startTimeZone As TimeZone = TimeZone.CurrentTimeZone
+        Dim localTimeZone As TimeZone = TimeZone.CurrentTimeZone
 
         ' Date.MinValue is treated as "not entered". The start and end checks are independent, so
         ' both messages can be returned together.
@@ -402,9 +402,9 @@ Public Class EBTMessageLogViewerPresenter
         ' the zone's offset has no UTC instant.
         If dtPicMessage.Count = 0 Then
             startDateTime = New DateTimeOffset(startDt.Year, startDt.Month, startDt.Day, startTm.Hour, startTm.Minute, startTm.Second,
-                                                startTimeZone.GetUtcOffset(New Date(startDt.Year, startDt.Month, startDt.Day, startTm.Hour, startTm.Minute, startTm.Second)))
+                                                localTimeZone.GetUtcOffset(New Date(startDt.Year, startDt.Month, startDt.Day, startTm.Hour, startTm.Minute, startTm.Second)))
             endDateTime = New DateTimeOffset(EndDt.Year, EndDt.Month, EndDt.Day, EndTm.Hour, EndTm.Minute, EndTm.Second, _
-                                             startTimeZone.GetUtcOffset(New Date(EndDt.Year, EndDt.Month, EndDt.Day, EndTm.Hour, EndTm.Minute, EndTm.Second)))
+                                             localTimeZone.GetUtcOffset(New Date(EndDt.Year, EndDt.Month, EndDt.Day, EndTm.Hour, EndTm.Minute, EndTm.Second)))
 
 
             ' DateTimeOffset compares instants, not wall-clock values. Each offset is the local zone's
