@@ -293,8 +293,8 @@ Public Class EBTMessageLogViewerPresenter
         Dim xmlString As String
         Dim eBTMessageLogReadOnly As cEBTMessageLogReadOnly
         Dim xnodes As XmlNodeList
-        Dim node1 As System.Xml.XmlNode
-        Dim node2 As System.Xml.XmlNode
+        Dim passwordNode As System.Xml.XmlNode
+        Dim usernameNode As System.Xml.XmlNode
 
         ' The row indexes the results of the last search. Before any search, EBTMessageEntity
         ' supplies an empty list, so any row index throws.
@@ -317,14 +317,14 @@ Public Class EBTMessageLogViewerPresenter
             ' Every element named exactly Password, at any depth, has its whole text replaced by a
             ' fixed mask. The popup therefore shows neither the value nor its length.
             xnodes = xmlDoc.GetElementsByTagName("Password")
-            For Each node1 In xnodes
-                node1.InnerText = "*****"
+            For Each passwordNode In xnodes
+                passwordNode.InnerText = "*****"
             Next
 
             ' Username elements are masked the same way before the XML is shown.
             xnodes = xmlDoc.GetElementsByTagName("Username")
-            For Each node2 In xnodes
-                node2.InnerText = "*****"
+            For Each usernameNode In xnodes
+                usernameNode.InnerText = "*****"
             Next
 
             'Setting value back to xml string

@@ -57,13 +57,13 @@ Partial Public Class MessageLogResponsePopup : Inherits BaseClass_Simple_Popup
 
     Private ReadOnly Property CurrentBoundResponse As TALMEBEX.SystemWide.EBTMessageLogViewer.Interface.BusinessEntities.cEBTMessageLogResponse Implements IMessageLogResponsePopup.CurrentBoundResponse
         Get
-            Dim cbr1 As cEBTMessageLogResponse = Nothing
+            Dim currentResponse As cEBTMessageLogResponse = Nothing
 
             If bsResponse IsNot Nothing AndAlso bsResponse.Current IsNot Nothing Then
-                cbr1 = DirectCast(bsResponse.Current, TALMEBEX.SystemWide.EBTMessageLogViewer.Interface.BusinessEntities.cEBTMessageLogResponse)
+                currentResponse = DirectCast(bsResponse.Current, TALMEBEX.SystemWide.EBTMessageLogViewer.Interface.BusinessEntities.cEBTMessageLogResponse)
             End If
             ' Returns Nothing when the binding source has no current item.
-            CurrentBoundResponse = cbr1
+            Return currentResponse
         End Get
     End Property
 
@@ -113,21 +113,21 @@ Partial Public Class MessageLogResponsePopup : Inherits BaseClass_Simple_Popup
     Public Sub BindData() Implements IMessageLogResponsePopup.BindData
         ' ToList builds the sorted copy before the Clear below, so the lazy query does not read a
         ' list that has already been emptied. The newest DispositionDt comes first.
-        Dim _responseDetailSorted = (From r In _responseDetail Order By r.DispositionDt Descending Select r).ToList
+        Dim responseDetailSorted = (From r In _responseDetail Order By r.DispositionDt Descending Select r).ToList
 
 
         ' The same list object is refilled in sorted order instead of being replaced, so anything
         ' else holding this list sees the new order.
         _responseDetail.Clear()
-        _responseDetail.AddRange(_responseDetailSorted)
+        _responseDetail.AddRange(responseDetailSorted)
 
         For Each r In _responseDetail
             'Need to populate the disposition text because it doesn't exist in it's original format from the web service
             'To do this we need to access the code table(Controller) to populate it
-            Dim sh1 As New Hashtable
-            Dim cd1 As cCode = Nothing
-            sh1.Add("AssignedCd", r.DispositionCd)
-            _presenter.DispositionCodes.FindFirstInTheList(sh1, cd1)
+            Dim criteria As New Hashtable
+            Dim dispositionCode As cCode = Nothing
+            criteria.Add("AssignedCd", r.DispositionCd)
+            _presenter.DispositionCodes.FindFirstInTheList(criteria, dispositionCode)
 
             'If there is no response, R date and W date populate with the disposition  date
             'Response is manufactured as time-out
@@ -138,8 +138,8 @@ Partial Public Class MessageLogResponsePopup : Inherits BaseClass_Simple_Popup
                 r.ResendDt = CDate(_MsgDtTime.LocalDateTime.ToString("MM/dd/yyyy hh:mm:ss tt"))
             End If
 
-            If cd1 IsNot Nothing Then
-                r.DispositionText = cd1.LongDc.Trim
+            If dispositionCode IsNot Nothing Then
+                r.DispositionText = dispositionCode.LongDc.Trim
             Else
                 ' A DispositionCd with no match in the code table is shown as "Timeout".
                 r.DispositionText = "Timeout"
@@ -180,18 +180,18 @@ Partial Public Class MessageLogResponsePopup : Inherits BaseClass_Simple_Popup
         If e.ColumnIndex = Me.DataGridView1.Columns("EBTHostReturnCdDataGridViewTextBoxColumn").Index AndAlso e.RowIndex >= 0 Then
 
             Dim currentCell As DataGridViewCell = Me.DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex)
-            Dim h As New Hashtable
-            Dim cd1 As cCode = Nothing
+            Dim criteria As New Hashtable
+            Dim returnCode As cCode = Nothing
             If currentCell.Value IsNot Nothing Then
                 ' The code is trimmed before lookup so that padded codes still match the
                 ' AssignedCd entry.
-                h.Add("AssignedCd", currentCell.Value.Trim)
-                _presenter.EBTHostResponseCodes.FindFirstInTheList(h, cd1)
-                Dim description1 As String
-                If cd1 IsNot Nothing Then
-                    description1 = cd1.LongDc.Trim
+                criteria.Add("AssignedCd", currentCell.Value.Trim)
+                _presenter.EBTHostResponseCodes.FindFirstInTheList(criteria, returnCode)
+                Dim description As String
+                If returnCode IsNot Nothing Then
+                    description = returnCode.LongDc.Trim
                 Else
-                    description1 = "Timeout"
+                    description = "Timeout"
                 End If
 
                 ' Get the column y and x of the Value cell. 
@@ -205,7 +205,7 @@ Partial Public Class MessageLogResponsePopup : Inherits BaseClass_Simple_Popup
                 Dim toolTipArea As New Rectangle(cellDisplayRectangle.X - currentCell.Size.Width, rowDisplayRectangle.Y - currentCell.Size.Height, currentCell.Size.Width, currentCell.Size.Height)
 
                 ' Show the ToolTip on the position of Above line.X=Cell.Top Right border,Y=Cell.Top border,2000 ms.
-                Me.ToolTip1.Show(description1, Me, Me.DataGridView1.Location.X + toolTipArea.X + toolTipArea.Size.Width, Me.DataGridView1.Location.Y + toolTipArea.Y + toolTipArea.Size.Height, 2000)
+                Me.ToolTip1.Show(description, Me, Me.DataGridView1.Location.X + toolTipArea.X + toolTipArea.Size.Width, Me.DataGridView1.Location.Y + toolTipArea.Y + toolTipArea.Size.Height, 2000)
             End If
 
         End If
