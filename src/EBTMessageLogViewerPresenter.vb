@@ -242,7 +242,7 @@ Public Class EBTMessageLogViewerPresenter
         _EBTMessages = _translator.Translate(Of cEBTMessageLogDatasetEntity)(ebtMessageLogsDomain)
 
         'Sorting the EBTMessageLog object based on EBTMessageDt and adding only rows that are required
-        Dim sortedEBTMessages As List(Of cEBTMessageLogReadOnly) = _EBTMessages.cEBTMessageLogList.OrderByDescending(Function(x) x.EBTMessageDt).Select(Function(x) x).ToList
+        Dim sortedEBTMessages As List(Of cEBTMessageLogReadOnly) = _EBTMessages.cEBTMessageLogList.OrderByDescending(Function(x) x.EBTMessageDt).ToList
 
         'Clearing the data view
         _EBTMessages.cEBTMessageLogList.Clear()
@@ -298,7 +298,7 @@ Public Class EBTMessageLogViewerPresenter
 
         ' The row indexes the results of the last search. Before any search, EBTMessageEntity
         ' supplies an empty list, so any row index throws.
-        eBTMessageLogReadOnly = (EBTMessageEntity.cEBTMessageLogList(row))
+        eBTMessageLogReadOnly = EBTMessageEntity.cEBTMessageLogList(row)
         xmlString = eBTMessageLogReadOnly.EBTMessageContentsXML
 
         If Not String.IsNullOrWhiteSpace(xmlString) Then
@@ -349,10 +349,10 @@ Public Class EBTMessageLogViewerPresenter
 
         ' Only rows that have at least one response open the popup. Otherwise a message box is
         ' shown instead.
-        detailsList = (EBTMessageEntity.cEBTMessageLogList(row).cEBTMessageLogResponseList)
+        detailsList = EBTMessageEntity.cEBTMessageLogList(row).cEBTMessageLogResponseList
 
         If detailsList.Count > 0 Then
-            eBTMessageLogReadOnly = (EBTMessageEntity.cEBTMessageLogList(row))
+            eBTMessageLogReadOnly = EBTMessageEntity.cEBTMessageLogList(row)
             economicUnitNr = eBTMessageLogReadOnly.EconomicUnitNr
             'Raising the event to display the EBTMessageResponseList
             RaiseEvent LoadResponseListPopUp(Me, New EventArgs(Of Long, String, DateTimeOffset, String, ClientList(Of cEBTMessageLogResponse))(economicUnitNr, eBTMessageLogReadOnly.EBTMessageTypeDc, eBTMessageLogReadOnly.EBTMessageDt, eBTMessageLogReadOnly.LatestDisposition, detailsList))

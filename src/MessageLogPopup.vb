@@ -19,7 +19,7 @@ Partial Public Class MessageLogPopup    ''''''''''''''''''''''''connected smartp
     ''' <summary>
     ''' Holds the XML until BindData runs. Nothing means the text box is left empty.
     ''' </summary>
-    Private Property _cardxml() As String
+    Private _cardxml As String
 #End Region
 
 #Region "Properties"

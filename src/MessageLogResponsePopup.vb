@@ -19,11 +19,11 @@ Partial Public Class MessageLogResponsePopup : Inherits BaseClass_Simple_Popup
     Implements IMessageLogResponsePopup
 
     Private _presenter As MessageLogResponsePopupPresenter = Nothing
-    Private Property _EU As Long
-    Private Property _MsgType As String
-    Private Property _MsgDtTime As DateTimeOffset
-    Private Property _latestDisposition As String
-    Private Property _responseDetail As ClientList(Of cEBTMessageLogResponse)
+    Private _EU As Long
+    Private _MsgType As String
+    Private _MsgDtTime As DateTimeOffset
+    Private _latestDisposition As String
+    Private _responseDetail As ClientList(Of cEBTMessageLogResponse)
 
     Public WriteOnly Property EconomicUnitNr() As Long Implements IMessageLogResponsePopup.EconomicUnitNr
         Set(ByVal value As Long)
@@ -55,12 +55,12 @@ Partial Public Class MessageLogResponsePopup : Inherits BaseClass_Simple_Popup
         End Set
     End Property
 
-    Private ReadOnly Property CurrentBoundResponse As TALMEBEX.SystemWide.EBTMessageLogViewer.Interface.BusinessEntities.cEBTMessageLogResponse Implements IMessageLogResponsePopup.CurrentBoundResponse
+    Private ReadOnly Property CurrentBoundResponse As cEBTMessageLogResponse Implements IMessageLogResponsePopup.CurrentBoundResponse
         Get
             Dim currentResponse As cEBTMessageLogResponse = Nothing
 
             If bsResponse IsNot Nothing AndAlso bsResponse.Current IsNot Nothing Then
-                currentResponse = DirectCast(bsResponse.Current, TALMEBEX.SystemWide.EBTMessageLogViewer.Interface.BusinessEntities.cEBTMessageLogResponse)
+                currentResponse = DirectCast(bsResponse.Current, cEBTMessageLogResponse)
             End If
             ' Returns Nothing when the binding source has no current item.
             Return currentResponse
@@ -86,7 +86,7 @@ Partial Public Class MessageLogResponsePopup : Inherits BaseClass_Simple_Popup
             _presenter = value
             ' The CreateNew attribute makes ObjectBuilder inject a new presenter for each view.
             ' The presenter is handed its view here.
-            _presenter.View = CType(Me, IMessageLogResponsePopup)
+            _presenter.View = Me
         End Set
     End Property
 
